@@ -144,6 +144,54 @@ EXIT_SUB_error:
             file_open_error.ShowDialog()
     End Sub
 
+    ''' <summary>
+    ''' Reads back the .omf file that SAVE_RAW_DATA_Click and DATA_NOT_SAVED write. A file not in
+    ''' that form, or whose record count disagrees with its count digits, loads nothing.
+    ''' </summary>
+    Private Sub OPEN_FILE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OPEN_FILE.Click
+        If Filesaved = 0 Then
+            DATA_NOT_SAVED()
+        End If
+        On Error GoTo EXIT_SUB_error
+        OpenFileDialog1.FileName = ""
+        ' The button's own caption is the title in the checked language.
+        OpenFileDialog1.Title = OPEN_FILE.Text
+        OpenFileDialog1.Filter = "DO Meter Files (*.omf)|*.omf"
+        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.FileName = "" Then Exit Sub
+        text_in = My.Computer.FileSystem.ReadAllText(OpenFileDialog1.FileName)
+        ' "$,#," and four count digits, then per record 105 characters each followed by a comma
+        ' and CR LF, so a record takes 212 characters, then "$$" and CR LF.
+        If Not System.Text.RegularExpressions.Regex.IsMatch(text_in, "^\$,#,(\d,){4}((.,){105}\r\n)*\$\$\r\n\z", System.Text.RegularExpressions.RegexOptions.Singleline) Then GoTo FILE_CORRUPT
+        ' The count digits say how many records follow: 3000 less their number.
+        If (Len(text_in) - 16) / 212 <> 3000 - Val(Mid(text_in, 5, 1) & Mid(text_in, 7, 1) & Mid(text_in, 9, 1) & Mid(text_in, 11, 1)) Then GoTo FILE_CORRUPT
+        TOTAL_MEM = 2999
+        SENT_LENGTH = 104
+        Max_d4 = Mid(text_in, 5, 1)
+        Max_d3 = Mid(text_in, 7, 1)
+        Max_d2 = Mid(text_in, 9, 1)
+        Max_d1 = Mid(text_in, 11, 1)
+        Maxrecord = TOTAL_MEM - ((Max_d4 * 1000) + (Max_d3 * 100) + (Max_d2 * 10) + Max_d1)
+        For xx = 0 To Maxrecord
+            For yy = 0 To SENT_LENGTH
+                Data(xx, yy) = Mid(text_in, 13 + xx * 212 + yy * 2, 1)
+            Next yy
+        Next xx
+        Clear_all_boxes()
+        Fill_Checkbox()
+        FILE_NAME_BOX.Text = "Raw Data File: " & OpenFileDialog1.FileName
+        Filesaved = 1
+        Exit Sub
+FILE_CORRUPT:
+        Beep()
+        File_Corrupt_Box.ShowDialog()
+        Exit Sub
+EXIT_SUB_error:
+        On Error Resume Next
+        Beep()
+        file_open_error.ShowDialog()
+    End Sub
+
     Public Sub grid_to_os_ref() 'Assumes easting and northing are in the global variables
         ' changes Gridref [global scope] to correct grid ref set i.e. 2 letters and 6 digits
         If Grideast <= 0 Or Grideast >= 700000 Or Gridnorth <= 0 Or Gridnorth >= 1000000 Then
