@@ -533,8 +533,8 @@ EXIT_SUB_error:
             ' Label format is "NNNN: DD-Mon-20YY hh:mm:ss", with the record number counted from 1.
             CheckedListBox1.Items.Add(Format(Record + 1, "0000") & ": " & Data(Record, 0) & Data(Record, 1) & "-" & Month & Decade & Data(Record, 4) & Data(Record, 5) & " " & Data(Record, 6) & Data(Record, 7) & ":" & Data(Record, 8) & Data(Record, 9) & ":" & Data(Record, 10) & Data(Record, 11))
 
-            ' fix_flag becomes 1 if any record has something other than "-" in field 14.
-            If Data(Record, 14) <> "-" Then fix_flag = 1
+            ' fix_flag becomes 1 if any record has a position: something other than "-" in field 18.
+            If Data(Record, 18) <> "-" Then fix_flag = 1
         Next
         For xx = 0 To Maxrecord
             CheckedListBox1.SetItemChecked(xx, True)
@@ -565,5 +565,12 @@ EXIT_SUB_error:
         TDS_CheckBox.Checked = True
         SAL_CheckBox.Checked = True
         SSG_CheckBox.Checked = True
+    End Sub
+
+    Private Sub CheckAllBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckAllBox.Click
+        ' Ticks or unticks every record in the list, as the box now stands.
+        For xx = 0 To CheckedListBox1.Items.Count - 1
+            CheckedListBox1.SetItemChecked(xx, CheckAllBox.Checked)
+        Next
     End Sub
 End Class

@@ -11,8 +11,7 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        ' This tests the previous Record, before it is reassigned below. A negative value left
-        ' from elsewhere blocks every refresh.
+        ' This tests the previous Record, before it is reassigned below.
         If Record < 0 Then
             Exit Sub
         End If

@@ -295,10 +295,11 @@ Partial Public Class Form1
         If DD_MM_BUTTON.Checked Then
             DD_DD_BUTTON.Checked = False
             ' SelectedIndex is -1 with nothing selected, so the checks below must come before any
-            ' Data lookup.
-            Record = CheckedListBox1.SelectedIndex
+            ' Data lookup, and before Record is set: a negative Record would block the record
+            ' list and every save and export.
             If Maxrecord < 0 Then Exit Sub
-            If Record < 0 Then Exit Sub
+            If CheckedListBox1.SelectedIndex < 0 Then Exit Sub
+            Record = CheckedListBox1.SelectedIndex
             Convert_to_digilat()
 
             LAT_BOX.Text = ""
@@ -338,9 +339,9 @@ Partial Public Class Form1
     Private Sub DD_DD_BUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DD_DD_BUTTON.Click
         If DD_DD_BUTTON.Checked Then
             DD_MM_BUTTON.Checked = False
-            Record = CheckedListBox1.SelectedIndex
             If Maxrecord < 0 Then Exit Sub
-            If Record < 0 Then Exit Sub
+            If CheckedListBox1.SelectedIndex < 0 Then Exit Sub
+            Record = CheckedListBox1.SelectedIndex
             ' Refreshes Digilat and Digilon for the selected record before they are formatted.
             Convert_to_digilat()
 

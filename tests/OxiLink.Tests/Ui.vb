@@ -82,4 +82,9 @@ Friend Module Ui
         Return form
     End Function
 
+    ''' <summary>Clicks control as a user does: a check box changes, then raises Click.</summary>
+    Sub Click(ByVal control As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+    End Sub
+
 End Module
