@@ -36,6 +36,11 @@ SKP1:
         If Temp1 = 1 Then
             Call Google_warning()
         End If
+        ' Google Maps shows at most 200 records. Cancel in the warning zeroes Temp2 and so ends
+        ' the export here.
+        If Temp2 > 200 Then
+            Call Google_map_warning()
+        End If
         ' No ticked record has a position, so the save dialog is never shown.
         If Temp2 = 0 Then
             Exit Sub

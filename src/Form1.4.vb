@@ -251,6 +251,9 @@ Partial Public Class Form1
             End If
 
             If (LAT_CheckBox.Checked) Then
+                ' Cleared so that a record without a position leaves the cell empty, not the
+                ' reading before it.
+                text_out = ""
                 Call Convert_to_digilat()
                 If (DD_MM_BUTTON.Checked) Then
                     text_out = Data(Record, 17) & " " & Data(Record, 18) & Data(Record, 19) & Chr(176) & Data(Record, 20) & Data(Record, 21) & "." & Data(Record, 22) & Data(Record, 23) & Data(Record, 24) & Data(Record, 25) & "'"
@@ -272,6 +275,7 @@ Partial Public Class Form1
 
 
             If (LON_CheckBox.Checked) Then
+                text_out = ""
                 Call Convert_to_digilat()
                 If (DD_MM_BUTTON.Checked) Then
                     text_out = Data(Record, 26) & " " & Data(Record, 27) & Data(Record, 28) & Data(Record, 29) & Chr(176) & Data(Record, 30) & Data(Record, 31) & "." & Data(Record, 32) & Data(Record, 33) & Data(Record, 34) & Data(Record, 35) & "'"

@@ -13,7 +13,9 @@ Partial Public Class Form1
         ' Either checkbox turns on both the latitude and the longitude lines.
         If LAT_CheckBox.Checked Or LON_CheckBox.Checked Then
             ' This is called once for both blocks. The longitude block below runs under the same
-            ' condition and uses Digilon without calling it again.
+            ' condition and uses Digilon without calling it again. Convert_to_digilat converts
+            ' Record, so Record is pointed at the record printed here first.
+            Record = temp_record
             Convert_to_digilat()
             If DD_MM_BUTTON.Checked = True Then
                 ' Writes hemisphere, degrees, degree sign and minutes to four decimals, for
