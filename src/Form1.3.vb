@@ -54,8 +54,8 @@ SKP1:
         If German_Button.Checked = True Then SaveFileDialog1.Title = "Als Google-Datei exportieren"
         SaveFileDialog1.Filter = "KML Files (*.kml)|*.kml"
         SaveFileDialog1.AddExtension = True
-        SaveFileDialog1.DefaultExt = "KML Files (*.kml)|*.kml"
-        SaveFileDialog1.FilterIndex = 2
+        SaveFileDialog1.DefaultExt = "kml"
+        SaveFileDialog1.FilterIndex = 1
         SaveFileDialog1.ShowDialog()
         If SaveFileDialog1.FileName = "" Then Exit Sub
         Filename = SaveFileDialog1.FileName
@@ -74,7 +74,7 @@ SKP1:
         Print(1, "<Document>" + Chr(13) + Chr(10))
         Print(1, "  <name>DO Meter Data</name>" + Chr(13) + Chr(10))
         Print(1, "  <open>1</open>" + Chr(13) + Chr(10))
-        Print(1, "  <description>File " + Filename + "</description>" + Chr(13) + Chr(10))
+        Print(1, "  <description>File " + System.Security.SecurityElement.Escape(Filename) + "</description>" + Chr(13) + Chr(10))
         Print(1, "  <Style id=""pushpin"">" + Chr(13) + Chr(10))
         Print(1, "   <IconStyle>" + Chr(13) + Chr(10))
         Print(1, "    <Icon>" + Chr(13) + Chr(10))

@@ -30,8 +30,8 @@ Partial Public Class Form1
         End If
         SaveFileDialog1.Filter = "XLS Files (*.xls)|*.xls"
         SaveFileDialog1.AddExtension = True
-        SaveFileDialog1.DefaultExt = "XLS Files (*.xls)|*.xls"
-        SaveFileDialog1.FilterIndex = 2
+        SaveFileDialog1.DefaultExt = "xls"
+        SaveFileDialog1.FilterIndex = 1
         SaveFileDialog1.ShowDialog() ' Show the dialog.(XLS)
         ' An empty name after the dialog is taken as a cancel.
         If SaveFileDialog1.FileName = "" Then Exit Sub
@@ -260,7 +260,7 @@ Partial Public Class Form1
                 End If
 
                 ' Decimal-degree output. Convert_to_digilat is called before Digilat is read.
-                If ((DD_MM_BUTTON.Checked = 0) And Not (Data(Record, 28) = "-")) Then
+                If ((DD_MM_BUTTON.Checked = 0) And Not (Data(Record, 18) = "-")) Then
                     text_out = Format$(Digilat(Record), "#0.00000")
                 End If
 

@@ -16,11 +16,11 @@ Partial Public Class Form1
             If German_Button.Checked = True Then SaveFileDialog1.Title = "Rohdaten nicht gespeichert! Nun auf Laufwerk speichern?"
 
             SaveFileDialog1.Filter = "DO Meter Files (*.omf)|*.omf"
-            SaveFileDialog1.DefaultExt = "DO Meter Files (*.omf)|*.omf"
+            SaveFileDialog1.DefaultExt = "omf"
 
 
 SaveFileDialog1.AddExtension = True
-            SaveFileDialog1.FilterIndex = 2
+            SaveFileDialog1.FilterIndex = 1
 
             SaveFileDialog1.ShowDialog()
             ' Cancelling the dialog leaves FileName empty, so nothing is written and Filesaved is
@@ -29,9 +29,8 @@ SaveFileDialog1.AddExtension = True
             Filename = SaveFileDialog1.FileName
             FileOpen(1, Filename, OpenMode.Output, OpenAccess.Write)
             Refresh()
-            ' From here on, write errors are skipped. Only failures up to and including FileOpen
-            ' reach EXIT_SUB_error.
-            On Error Resume Next
+            ' A failed write, like a failed FileOpen, reaches EXIT_SUB_error and leaves Filesaved
+            ' unchanged.
             Cursor = Cursors.WaitCursor
             Print(1, "$")
             Print(1, ",")
@@ -71,7 +70,11 @@ SaveFileDialog1.AddExtension = True
 
             Exit Sub
 EXIT_SUB_error:
+        ' GoTo -1 lets the handler skip its own errors: after a failed write FileClose raises
+        ' twice more before it gives up file number 1, which the next save opens again.
+        On Error GoTo -1
         On Error Resume Next
+            FileClose(1) : FileClose(1)
             Cursor = Cursors.Arrow
             Beep()
             file_open_error.ShowDialog()
@@ -91,15 +94,14 @@ EXIT_SUB_error:
 
             If German_Button.Checked = True Then SaveFileDialog1.Title = "Als Rohdaten speichern"
             SaveFileDialog1.Filter = "DO Meter Files (*.omf)|*.omf"
-            SaveFileDialog1.DefaultExt = "DO Meter Files (*.omf)|*.omf"
+            SaveFileDialog1.DefaultExt = "omf"
         SaveFileDialog1.AddExtension = True
-            SaveFileDialog1.FilterIndex = 2
+            SaveFileDialog1.FilterIndex = 1
             SaveFileDialog1.ShowDialog()
             If SaveFileDialog1.FileName = "" Then Exit Sub
             Filename = SaveFileDialog1.FileName
             FileOpen(1, Filename, OpenMode.Output, OpenAccess.Write)
             Refresh()
-            On Error Resume Next
             Cursor = Cursors.WaitCursor
             Print(1, "$")
             Print(1, ",")
@@ -138,7 +140,11 @@ EXIT_SUB_error:
             Cursor = Cursors.Arrow
             Exit Sub
 EXIT_SUB_error:
+        ' GoTo -1 lets the handler skip its own errors: after a failed write FileClose raises
+        ' twice more before it gives up file number 1, which the next save opens again.
+        On Error GoTo -1
         On Error Resume Next
+            FileClose(1) : FileClose(1)
             Cursor = Cursors.Arrow
             Beep()
             file_open_error.ShowDialog()
@@ -298,7 +304,7 @@ EXIT_SUB_error:
                         I(3) = (1 / 24) * nu * Math.Sin(phi) * (Math.Cos(phi) ^ 3) * (5 - (Math.Tan(phi) ^ 2) + (9 * eta2))
 
                         'eq (9)
-                        I(4) = (1 / 720) * nu * Math.Sin(phi) * (Math.Cos(phi) ^ 5) * (61 - (58 * (Math.Tan(phi) ^ 6)))
+                        I(4) = (1 / 720) * nu * Math.Sin(phi) * (Math.Cos(phi) ^ 5) * (61 - (58 * (Math.Tan(phi) ^ 2)) + (Math.Tan(phi) ^ 4))
 
                         'eq (10)
                         I(5) = nu * Math.Cos(phi)
@@ -308,7 +314,7 @@ EXIT_SUB_error:
 
                         'eq (12)
                         I(7) = (1 / 120) * nu * (Math.Cos(phi) ^ 5)
-                        I(7) = I(7) * (5 - (18 * (Math.Tan(phi) ^ 6)) + (14 * eta2) - (58 * (Math.Tan(phi) ^ 2) * eta2))
+                        I(7) = I(7) * (5 - (18 * (Math.Tan(phi) ^ 2)) + (Math.Tan(phi) ^ 4) + (14 * eta2) - (58 * (Math.Tan(phi) ^ 2) * eta2))
 
                         'eq (13)
                         Gridnorth = N0 + I(1) + (I(2) * (P ^ 2)) + ((I(3)) * (P ^ 4)) + ((I(4)) * (P ^ 6)) + 0.5

@@ -52,8 +52,8 @@ Partial Public Class Form1
         End If
         SaveFileDialog1.Filter = "TXT Files (*.txt)|*.txt"
         SaveFileDialog1.AddExtension = True
-        SaveFileDialog1.DefaultExt = "TXT Files (*.txt)|*.txt"
-        SaveFileDialog1.FilterIndex = 2
+        SaveFileDialog1.DefaultExt = "txt"
+        SaveFileDialog1.FilterIndex = 1
         SaveFileDialog1.ShowDialog()
         ' The dialog result is not read. Cancel is detected by FileName still being the empty
         ' string it was set to above, and then no file is created.
@@ -369,7 +369,7 @@ Partial Public Class Form1
                     res_low = Record
                 End If
                 If res(res_low) = 0 Then
-                    res_low = res_low + 1 ' disregard 0 value
+                    res_low = Record ' disregard 0 value
                 End If
                 ' Resistivity is summed and counted only for records with EC above zero. avg_res
                 ' is therefore the mean over res_count records, not over total_records.

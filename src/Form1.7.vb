@@ -158,7 +158,7 @@ Partial Public Class Form1
         End If
 
 
-        If DD_MM_BUTTON.Checked = False And Data(CInt(Record), 28) <> "-" Then
+        If DD_MM_BUTTON.Checked = False And Data(CInt(Record), 18) <> "-" Then
             LAT_BOX.Text = Data(CInt(Record), 17) & " " & Format(Digilat(CInt(Record)), "#0.00000") & "°"
         End If
 
@@ -260,6 +260,7 @@ Partial Public Class Form1
         End If
 
         If Data(CInt(Record), 12) = "-" Then
+            Lon(1) = 0
         Else
             Lon(1) = Data(CInt(Record), 12)
         End If

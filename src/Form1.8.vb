@@ -311,7 +311,7 @@ Partial Public Class Form1
                                             Data(Record, 20) & Data(Record, 21) & "." & _
                                            Data(Record, 22) & Data(Record, 23) & Data(Record, 24) & Data(Record, 25) & "'"
             End If
-            If DD_MM_BUTTON.Checked = False And Data(Record, 28) <> "-" Then LAT_BOX.Text = Data(Record, 17) & " " & Format(Digilat(Record), "#0.00000") & "°"
+            If DD_MM_BUTTON.Checked = False And Data(Record, 18) <> "-" Then LAT_BOX.Text = Data(Record, 17) & " " & Format(Digilat(Record), "#0.00000") & "°"
 
             LON_BOX.Text = ""
             If DD_MM_BUTTON.Checked Then
@@ -353,8 +353,8 @@ Partial Public Class Form1
                                            Data(Record, 22) & Data(Record, 23) & Data(Record, 24) & Data(Record, 25) & "'"
             End If
             ' Decimal degrees to five places, still prefixed by the hemisphere letter because
-            ' Digilat is unsigned. Only shown when column 28 is not "-".
-            If DD_MM_BUTTON.Checked = False And Data(Record, 28) <> "-" Then LAT_BOX.Text = Data(Record, 17) & " " & Format(Digilat(Record), "#0.00000") & "°"
+            ' Digilat is unsigned. Only shown when column 18 is not "-".
+            If DD_MM_BUTTON.Checked = False And Data(Record, 18) <> "-" Then LAT_BOX.Text = Data(Record, 17) & " " & Format(Digilat(Record), "#0.00000") & "°"
 
             LON_BOX.Text = ""
             If DD_MM_BUTTON.Checked Then

@@ -22,9 +22,9 @@ Partial Public Class Form1
                 ' example "N 51°30.1234'".
                 text_out = Data(temp_record, 17) & " " & Data(temp_record, 18) & Data(temp_record, 19) & Chr(176) & Data(temp_record, 20) & Data(temp_record, 21) & "." & Data(temp_record, 22) & Data(temp_record, 23) & Data(temp_record, 24) & Data(temp_record, 25) & "'"
             End If
-            ' When the decimal form is chosen and field 28 holds "-", text_out stays empty and
+            ' When the decimal form is chosen and field 18 holds "-", text_out stays empty and
             ' only the "Lat: " label is written.
-            If Not DD_MM_BUTTON.Checked = True And Not (Data(temp_record, 28) = "-") Then
+            If Not DD_MM_BUTTON.Checked = True And Not (Data(temp_record, 18) = "-") Then
                 text_out = Data(temp_record, 17) & " " & Format(Digilat(temp_record), "#0.00000") & Chr(176)
             End If
             '    prepare for printing

@@ -11,9 +11,13 @@ Public Class ExportTests
 
     ''' <summary>Clicks an export button with these records, answers the dialogs, returns the file.</summary>
     Private Shared Function Export(ByVal button As String, ByVal prepare As Action(Of OxiLink.Form1), ByVal ParamArray before() As Action(Of Form)) As String
+        Return Export(Records, button, prepare, before)
+    End Function
+
+    Private Shared Function Export(ByVal records() As String, ByVal button As String, ByVal prepare As Action(Of OxiLink.Form1), ByVal ParamArray before() As Action(Of Form)) As String
         Dim text As String = Nothing
         Ui.Run(Sub()
-                   Dim form = Ui.StartWith(Records)
+                   Dim form = Ui.StartWith(records)
                    prepare(form)
                    Dim path = IO.Path.Combine(Ui.NewFolder(), "export")
                    Ui.Answer(before.Concat({Ui.Choose(form.SaveFileDialog1, path)}).ToArray())
@@ -75,6 +79,18 @@ Public Class ExportTests
     End Sub
 
     <Fact>
+    Public Sub Text_report_ranges_take_only_the_ticked_readings()
+        ' A negative temperature after a two-digit SSG, and a first record without conductivity
+        ' beside an unticked one that was shown (its resistivity converted) before the export.
+        Dim report = Export({Omf.Put(Omf.Put(Omf.Put(Omf.Sample, 46, "000000"), 66, "253"), 77, "000000"),
+                             Omf.Put(Omf.Put(Omf.Sample, 12, "----"), 77, "000040"),
+                             Omf.Put(Omf.Sample, 12, "-2.5")},
+                            "SAVE_AS_TEXT", Sub(form) form.CheckedListBox1.SelectedIndex = 1)
+        Assert.Contains("Temp: 	24.0C			9.50C", report)
+        Assert.Contains("RES: 		80 R.cm	Tag: 0003", report)
+    End Sub
+
+    <Fact>
     Public Sub Google_Maps_warning_over_200_records_Cancel_ends_and_Continue_goes_on()
         Ui.Run(Sub()
                    Dim form = Ui.StartWith(Enumerable.Repeat(Omf.Sample, 201).ToArray())
@@ -90,15 +106,16 @@ Public Class ExportTests
     End Sub
 
     <Theory>
-    <InlineData("SAVE_EXCEL")>
-    <InlineData("SAVE_GOOGLE")>
-    <InlineData("SAVE_AS_TEXT")>
-    <InlineData("SAVE_RAW_DATA")>
-    Public Sub A_path_that_cannot_be_written_shows_file_open_error(ByVal button As String)
+    <InlineData("SAVE_EXCEL", "/no/such/folder/export")>
+    <InlineData("SAVE_GOOGLE", "/no/such/folder/export")>
+    <InlineData("SAVE_AS_TEXT", "/no/such/folder/export")>
+    <InlineData("SAVE_RAW_DATA", "/no/such/folder/export")>
+    <InlineData("SAVE_RAW_DATA", "/dev/full")>
+    Public Sub A_path_that_cannot_be_written_shows_file_open_error(ByVal button As String, ByVal path As String)
         Dim shown As String = Nothing
         Ui.Run(Sub()
                    Dim form = Ui.StartWith(Omf.Sample)
-                   Ui.Answer(Ui.Choose(form.SaveFileDialog1, "/no/such/folder/export"),
+                   Ui.Answer(Ui.Choose(form.SaveFileDialog1, path),
                              Sub(box)
                                  shown = box.GetType().Name
                                  box.Close()

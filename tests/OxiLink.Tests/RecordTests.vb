@@ -98,6 +98,7 @@ Public Class RecordTests
     <InlineData("N57284500W004135000", "NH 665 449", "30V 426535 6370832")>
     <InlineData("N52378000E001175000", "TG 227 087", "31U 384380 5832483")>
     <InlineData("N58124600W006233400", "NB 421 328", "29V 653416 6454803")>
+    <InlineData("N58145000W007595000", "NA 484 438", "29V 559198 6456059")>
     <InlineData("N50100000E009000000", "Out of Area", "32U 500000 5557162")>
     Public Sub Grid_and_UTM_references_of_known_positions(ByVal position As String, ByVal grid As String, ByVal utm As String)
         Ui.Run(Sub()

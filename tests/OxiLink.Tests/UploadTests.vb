@@ -61,6 +61,16 @@ Public Class UploadTests
                    Dim form = Ui.StartForm()
                    Dim records = Omf.File(Omf.Sample, Omf.NoPosition(Omf.Sample))
                    Upload(form, records)
+                   ' A save that fails, as on a full disk, is reported and offered again next time.
+                   Dim shown As String = Nothing
+                   Ui.Answer(Ui.Choose(form.SaveFileDialog1, "/dev/full"),
+                             Sub(box)
+                                 shown = box.GetType().Name
+                                 box.Close()
+                             End Sub,
+                             Sub(box) box.Close())
+                   form.UPLOAD.PerformClick()
+                   Assert.Equal("file_open_error", shown)
                    Dim saved = IO.Path.Combine(Ui.NewFolder(), "unsaved.omf")
                    Dim title As String = Nothing
                    Ui.Answer(Sub(d)
