@@ -286,16 +286,15 @@ EXIT_SUB_error:
                         PHI0 = 176400000 '49:00:00
                         E0 = 400000 '400km
                         N0 = -100000 '-100km
-                        ' The factor is pi/648000000, the radians in one thousandth of an arc
-                        ' second.
-                        phi = 0.000000004848136811095679 * Latitude 'Latitude (itude N)
+                        ' PI / 648000000 is the radians in one thousandth of an arc second.
+                        phi = PI / 648000000 * Latitude 'Latitude (itude N)
                         nu = A / Math.Sqrt(1 - (e2 * ((Math.Sin(phi)) ^ 2)))
-                        rho = nu * 0.9932773299783085 / (1 - (e2 * ((Math.Sin(phi)) ^ 2)))
+                        rho = nu * (1 - e2) / (1 - (e2 * ((Math.Sin(phi)) ^ 2)))
                         eta2 = (nu / rho) - 1
                         ' P is the longitude difference from the central meridian, in radians.
-                        P = 0.000000004848136811095679 * (Longitude - LAMBDA0) 'Longitude (itude E)
+                        P = PI / 648000000 * (Longitude - LAMBDA0) 'Longitude (itude E)
                         'eq (6)
-                        I(1) = meridian((0.000000004848136811095679 * PHI0), phi)
+                        I(1) = meridian((PI / 648000000 * PHI0), phi)
 
                         'eq (7)
                         I(2) = (0.5 * nu * Math.Sin(phi) * Math.Cos(phi))
@@ -414,7 +413,7 @@ EXIT_SUB_error:
     Public Function meridian(ByVal phi1 As Double, ByVal phi2 As Double) 'implements eq (14)
         sum = phi1 + phi2
         diff = phi2 - phi1
-        Return (B) * ((1.0016899013159963 * diff) - (0.0050675657444587355 * Math.Sin(diff) * Math.Cos(sum)) + (0.000005341013022477932 * Math.Sin(2 * diff) * Math.Cos(2 * sum)) - (0.000000006993470099844687 * Math.Sin(3 * diff) * Math.Cos(3 * sum)))
+        Return (B) * (((1 + n + (5 / 4) * n2 + (5 / 4) * n3) * diff) - ((3 * n + 3 * n2 + (21 / 8) * n3) * Math.Sin(diff) * Math.Cos(sum)) + (((15 / 8) * n2 + (15 / 8) * n3) * Math.Sin(2 * diff) * Math.Cos(2 * sum)) - ((35 / 24) * n3 * Math.Sin(3 * diff) * Math.Cos(3 * sum)))
     End Function
 
     ''' <summary>

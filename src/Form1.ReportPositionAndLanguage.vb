@@ -238,7 +238,7 @@ Partial Public Class Form1
             ' E22 to H22 are the coefficients of the meridian arc series. E25 then gives the arc
             ' length from the equator.
             E22 = G16 * (1 + I16 + 5 * I16 ^ 2 / 4 + 5 * I16 ^ 3 / 4)
-            F22 = -1 * G16 * (3 * I16 / 2 + 3 * I16 ^ 2 / 2 + 21 * I16 ^ 3 / 16)
+            F22 = -G16 * (3 * I16 / 2 + 3 * I16 ^ 2 / 2 + 21 * I16 ^ 3 / 16)
             G22 = G16 * (15 * I16 ^ 2 / 16 + 15 * I16 ^ 3 / 16)
             H22 = -35 * G16 * I16 ^ 3 / 48
             E25 = E22 * F19 + F22 * Math.Sin(2 * F19) + G22 * Math.Sin(4 * F19) + H22 * Math.Sin(6 * F19)
@@ -263,9 +263,9 @@ Partial Public Class Form1
             If F34 >= 0 Then
                 I34 = Int(F34 + 0.5)
             Else
-                ' F34 is negative south of the equator. 1.00000005E+07 is the 10,000,000 m false
-                ' northing plus 0.5 for rounding.
-                I34 = Int(F34 + 1.00000005E+07)
+                ' F34 is negative south of the equator: the 10,000,000 m false northing is added,
+                ' plus 0.5 for rounding.
+                I34 = Int(F34 + 10000000.5)
             End If
             ' The zone is padded to two digits, the easting to six and the northing to seven. For
             ' example, zone 5 prints as "05".
