@@ -18,10 +18,8 @@ Partial Public Class Form1
             DATA_NOT_SAVED()
         End If
         Upload_Box.ShowDialog()
-        text_out = Upload_Box.DialogResult
-        ' DialogResult values: 2 is Cancel and 1 is OK.
-        If text_out = 2 Then Exit Sub
-        If text_out = 1 Then Upload_Box.Hide()
+        If Upload_Box.DialogResult = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If Upload_Box.DialogResult = System.Windows.Forms.DialogResult.OK Then Upload_Box.Hide()
         Me.Refresh()
         Me.Cursor = Cursors.WaitCursor
         Clear_all_boxes()
@@ -47,12 +45,13 @@ Partial Public Class Form1
                 CharX = SerialPort1.ReadByte() : CharY = SerialPort1.ReadByte()
                 If CharX = "36" And CharY = "36" Then
                     ' This leaves the port open so the record download continues on it.
-                    GoTo 3
+                    GoTo Meter_found
                 Else : SerialPort1.Close()
                 End If
             End If
         Next
-2:      Filesaved = 1
+Meter_not_found:
+        Filesaved = 1
         Me.Cursor = Cursors.Arrow
         Beep()
         Error_box.ShowDialog()
@@ -68,7 +67,8 @@ Partial Public Class Form1
             "und die Mitteilung 'USB ANGESCHLOSSEN' angezeigt wird"
         Exit Sub
 
-1:      On Error Resume Next
+Transfer_failed:
+        On Error Resume Next
         Filesaved = 1
         Me.Cursor = Cursors.Arrow
         If English_Button.Checked = True Then Error_box.Label1.Text = "        There was a problem with the data transfer" & vbCrLf & _
@@ -79,9 +79,10 @@ Partial Public Class Form1
             "Probieren Sie es noch mal"
         ProgressBar1.Visible = False : TextBox1.Text = "" : TextBox1.Visible = False
         SerialPort1.Close()
-        GoTo 2
+        GoTo Meter_not_found
 
-3:      Max_d4 = Chr(SerialPort1.ReadByte())
+Meter_found:
+        Max_d4 = Chr(SerialPort1.ReadByte())
         Max_d3 = Chr(SerialPort1.ReadByte())
         Max_d2 = Chr(SerialPort1.ReadByte())
         Max_d1 = Chr(SerialPort1.ReadByte())
@@ -97,10 +98,10 @@ Partial Public Class Form1
         FILE_NAME_BOX.Text = ""
         FILE_NAME_BOX.Refresh()
         ' A count above TOTAL_MEM makes Maxrecord negative, so no records are read.
-        If Maxrecord < 0 Then GoTo 4
+        If Maxrecord < 0 Then GoTo Transfer_done
 
         'Start counters
-        On Error GoTo 1
+        On Error GoTo Transfer_failed
         For xx = 0 To Maxrecord
             ' This is skipped for a single record to avoid dividing by zero. For example, with
             ' Maxrecord 9 and xx 3, the bar shows 33.
@@ -115,14 +116,14 @@ Partial Public Class Form1
                 Data(xx, yy) = Chr(Temp1)
             Next yy
         Next xx
-        CharX = "" : CharY = ""
         CharX = SerialPort1.ReadByte() : CharY = SerialPort1.ReadByte()
         ' Two trailing bytes of 36 close the transfer. Anything else counts as a failure.
-        If Not CharX = "36" Or Not CharY = "36" Then GoTo 1
+        If Not CharX = "36" Or Not CharY = "36" Then GoTo Transfer_failed
         ' This marks the data as unsaved, so closing or a new upload warns first.
         Filesaved = 0
 
-4:      Beep()
+Transfer_done:
+        Beep()
         'Serial port connected, sucessful file
         SerialPort1.Close()
         ProgressBar1.Visible = False
