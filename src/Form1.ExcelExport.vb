@@ -10,7 +10,7 @@ Partial Public Class Form1
     ''' Writes a header row, then one tab-separated row per ticked record. Each row holds the tag,
     ''' date, time and every ticked reading, in the same order as the headings.
     ''' </summary>
-    Private Sub SAVE_EXCEL_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SAVE_EXCEL.Click
+    Private Sub SAVE_EXCEL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SAVE_EXCEL.Click
         'SAVE to Excel Spreadsheet
         On Error GoTo Error_Saving_file
         ' Nothing is exported until records are loaded and one is selected. Record is reused below

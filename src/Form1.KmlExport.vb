@@ -7,7 +7,7 @@ Partial Public Class Form1
     ''' only checks and counts, so no file is created when there is nothing to export.
     ''' </summary>
     Private Sub SAVE_GOOGLE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SAVE_GOOGLE.Click
-        On Error GoTo L0
+        On Error GoTo Error_Saving_file
 
         If Maxrecord < 0 Then Exit Sub
         If Record < 0 Then Exit Sub
@@ -64,8 +64,8 @@ SKP1:
         FileOpen(1, Filename, OpenMode.Output, OpenAccess.Write)
 
         Me.Refresh()
-        ' From here on, errors no longer reach L0. A failing statement is skipped and the export
-        ' carries on.
+        ' From here on, errors no longer reach Error_Saving_file. A failing statement is skipped
+        ' and the export carries on.
         On Error Resume Next
         Cursor = Cursors.WaitCursor
 
@@ -322,7 +322,7 @@ SKP00:
 
 ' Only errors raised before the resume-next point above land here. That covers the first pass, the
 ' dialog and opening the file.
-L0:
+Error_Saving_file:
         On Error Resume Next
         Cursor = Cursors.Arrow
 
