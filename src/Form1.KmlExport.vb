@@ -1,7 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Const n As Double = 0.0016863406406478845
     ''' <summary>
     ''' Writes every ticked record that has a hemisphere letter as a KML placemark. A first pass
     ''' only checks and counts, so no file is created when there is nothing to export.

@@ -222,6 +222,7 @@ Partial Public Class Form1
     Const A As Double = 6375836.6448
     Const B As Double = 6354369.181351548
     Const e2 As Double = 0.006722670021691496 '(A ^ 2 - B ^ 2) / (A ^ 2)
+    Const n As Double = 0.0016863406406478845
     ''' <summary>
     ''' e2, n, n2 and n3 are typed-in values, not worked out from A and B. If A or B changes, all
     ''' four must be recomputed by hand. n2 is n squared and n3 is n cubed: 0.00168634064 squared is
